@@ -1,0 +1,68 @@
+Imports System.Drawing.Drawing2D
+
+''' <summary>
+''' Shows the quest's progress, or its end state, styled by that state.
+''' </summary>
+Public Class LBLQuestInfo
+    Inherits Label
+
+    Private mSimuData As CSimuData
+
+    Public ReadOnly Property SimuData() As CSimuData
+        Get
+            Return mSimuData
+        End Get
+    End Property
+
+    Public Sub InitControl(ByVal simuData As CSimuData)
+        mSimuData = simuData
+    End Sub
+
+    Public Sub Draw()
+        ' Does nothing until InitControl has supplied data.
+        If mSimuData Is Nothing Then Return
+        Dim quest As CQuest = mSimuData.Quest
+
+        ' Bold red marks a clear, bold blue a lose or error, and regular black shows ongoing
+        ' progress.
+        If quest.CompleteFlag = True Then
+            Me.Font = New Font(Me.Font, FontStyle.Bold)
+            Me.ForeColor = Color.Red
+        ElseIf quest.LoseFlag = True Then
+            Me.Font = New Font(Me.Font, FontStyle.Bold)
+            Me.ForeColor = Color.Blue
+        ElseIf quest.ErrorFlag = True Then
+            Me.Font = New Font(Me.Font, FontStyle.Bold)
+            Me.ForeColor = Color.Blue
+        Else
+            Me.Font = New Font(Me.Font, FontStyle.Regular)
+            Me.ForeColor = Color.Black
+        End If
+
+        Me.Text = quest.GetQuestInfo
+    End Sub
+End Class
+
+Public Class LBLQuestTitle
+    Inherits Label
+
+    Private mSimuData As CSimuData
+
+    Public ReadOnly Property SimuData() As CSimuData
+        Get
+            Return mSimuData
+        End Get
+    End Property
+
+    Public Sub InitControl(ByVal simuData As CSimuData)
+        mSimuData = simuData
+    End Sub
+
+    Public Sub Draw()
+        If mSimuData Is Nothing Then Return
+        Dim quest As CQuest = mSimuData.Quest
+
+        ' Wraps the goal text in 【】 brackets.
+        Me.Text = String.Format("【{0}】", quest.GetQuestTitle())
+    End Sub
+End Class
