@@ -12,7 +12,7 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.frmMDIParent
+            Me.MainForm = Global.PuyoSet.frmMDIParent
         End Sub
     End Class
 End Namespace
