@@ -392,7 +392,8 @@ Case 1 To 5
    field(col, row) = 1
    Dim list As List(Of Integer) = New List(Of Integer)()
    list.Add(GetFieldIndex(col, row))
-   For c As Integer = 0 To list.Count - 1
+   Dim c As Integer = 0
+   Do While c < list.Count
 Dim index As Integer = list(c)
 Dim col1 As Integer = GetCol(index)
 Dim row1 As Integer = GetRow(index)
@@ -406,7 +407,8 @@ For dir As Integer = 0 To 3
     list.Add(GetFieldIndex(col2, row2))
     field(col2, row2) = 2
 Next dir
-   Next c
+   c += 1
+   Loop
    If (list.Count >= mEraseCount) Then Return True
   End Select
 Next row
@@ -438,7 +440,8 @@ Case 1 To 5
    field(col, row) = 1
    Dim list As List(Of Integer) = New List(Of Integer)()
    list.Add(GetFieldIndex(col, row))
-   For c As Integer = 0 To list.Count - 1
+   Dim c As Integer = 0
+   Do While c < list.Count
 Dim index As Integer = list(c)
 Dim col1 As Integer = GetCol(index)
 Dim row1 As Integer = GetRow(index)
@@ -451,7 +454,8 @@ For dir As Integer = 0 To 3
     list.Add(GetFieldIndex(col2, row2))
     field(col2, row2) = 2
 Next dir
-   Next c
+   c += 1
+   Loop
    If (list.Count >= mEraseCount) Then
 flagErase = True
 
@@ -520,7 +524,7 @@ scoreB = App.ScoreBonus.BonusB.GetBonus(colorCount)
 mScoreLeft = scorePuyo
 ' Score gains base points times the bonus sum. Example: 4 blocks at 10 points with a bonus
 ' sum of 3 adds 40 x 3 = 120.
-mScoreRight = App.ScoreBonus.GetBonusSum(scoreA, scoreB, scoreC, samePlace)
+mScoreRight = App.ScoreBonus.GetBonusSum(scoreA, scoreB, scoreC, App.ScoreBonus.BonusD.GetBonus(typeCount))
 mScore += (mScoreLeft * mScoreRight)
  Else
 ' A step with nothing erased ends the chain. Score keeps its total.

@@ -127,8 +127,8 @@ Public Class CFileText
 
                         With orderData
                             Select Case .Puyo1
-                                Case EPuyo.Non
-                                Case EPuyo.Up, EPuyo.Right, EPuyo.Down, EPuyo.Left, EPuyo.Jiku
+                                Case EPuyo.Hole
+                                Case EPuyo.Red, EPuyo.Green, EPuyo.Blue, EPuyo.Yellow, EPuyo.Purple
                                     strOrder += CInputText.GetPuyoString(.Puyo1) + CInputText.GetPuyoString(.Puyo2)
 
                                     ' Only columns 1 to 6 write a column and direction; any other
@@ -139,7 +139,7 @@ Public Class CFileText
                                         Case Else
                                             strOrder += CInputText.GetEndFlagString(.EndFlag)
                                     End Select
-                                Case EPuyo.Jyama
+                                Case EPuyo.Ojyama
                                     '   [*][1,...,6]
                                     strOrder += String.Format("{0}[{1}]", CInputText.GetPuyoString(.Puyo1), .JyamaCountsText)
                                 Case EPuyo.Wait
@@ -148,7 +148,7 @@ Public Class CFileText
                         End With
 
                         ' Each move is numbered from 1 with two digits and a full-width colon,
-                        ' e.g. "01：" followed by the move text. EPuyo.Non leaves the text empty.
+                        ' e.g. "01：" followed by the move text. EPuyo.Hole leaves the text empty.
                         writer.WriteLine(String.Format("{1}{0}{2}", "：", (orderChildIndex + 1).ToString("00"), strOrder))
                     Next
                 Next

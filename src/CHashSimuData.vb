@@ -53,7 +53,7 @@ Public Class CHashSimuData
         With simuData.Field
             For col As Integer = 2 To 4
                 For row As Integer = 0 To 2
-                    .Puyo(col, row) = 0
+                    .Items(col, row) = 0
                 Next row
             Next col
         End With

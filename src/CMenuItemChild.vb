@@ -157,7 +157,7 @@ Public Class CMenuItemChild
                     ' AndAlso short-circuits, so Order(index) is read only after index is known to
                     ' be in range. An empty Order, or an index of -1, disables the item without
                     ' throwing.
-                    Dim enable2 As Boolean = (0 <= index AndAlso index < frm.SimuData.Order.Count AndAlso frm.SimuData.Order(index).Puyo1 = CPuyo.EPuyoType.Ojyama)
+                    Dim enable2 As Boolean = (0 <= index AndAlso index < frm.SimuData.Order.Count AndAlso frm.SimuData.Order(index).Puyo1 = EPuyo.Ojyama)
                     .Add(MakeToolStripMenuItem("おじゃまぷよ降下削除(&R)...", frm, EActionType.SimuOjyamaDelete, enable2))
                 End If
                 If isEditMode OrElse isSimuMode Then

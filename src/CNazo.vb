@@ -72,6 +72,17 @@ Public Class CNazo
         End Select
     End Function
 
+    ''' <summary>
+    ''' フィールドのセルの値（空き・壁）
+    ''' </summary>
+    Public Const CELLNONE As Integer = 0
+    Public Const CELLFIXED As Integer = 7
+    ''' <summary>
+    ''' mField などの添字（ぷよ全て・色ぷよ全て）
+    ''' </summary>
+    Public Const [OBJECT] As Integer = 0
+    Public Const COLOR_ERASED As Integer = 7
+
     Private mNazoIndex As Integer
     Private mNazoColor As Integer
     Private mNazoCount As Integer

@@ -154,7 +154,7 @@ Public Class COutputImageField
                     For col As Integer = 1 To cols
                         Dim toX As Integer = nextOffsetX + col * size
 
-                        Dim srcRect As Rectangle = GetPuyoRect(.Puyo(col, row))
+                        Dim srcRect As Rectangle = GetPuyoRect(.Items(col, row))
 
                         Dim drawRect As New Rectangle(toX, toY, srcRect.Width, srcRect.Height)
                         g.DrawImage(mChip.Bitmap, drawRect, srcRect, GraphicsUnit.Pixel)
@@ -319,7 +319,7 @@ Public Class COutputImageField
                     For col As Integer = 1 To cols
                         Dim toX As Integer = nextOffsetX + col * chinsize
 
-                        Dim srcRect As Rectangle = chip.GetPuyoRect(.Puyo(col, row))
+                        Dim srcRect As Rectangle = chip.GetPuyoRect(.Items(col, row))
 
                         Dim drawRect As New Rectangle(toX, toY, srcRect.Width, srcRect.Height)
                         g.DrawImage(chip.Bitmap, drawRect, srcRect, GraphicsUnit.Pixel)

@@ -42,7 +42,7 @@ Public Class CUrlInosendoCom
             For row As Integer = 1 To .Rows
                 For col As Integer = 1 To .Cols
                     Dim index As Integer = (row - 1) * .Cols + (col - 1)
-                    .Puyo(col, row) = PuyoFromInosendo(Val(queryString(index)))
+                    .Items(col, row) = PuyoFromInosendo(Val(queryString(index)))
                 Next col
             Next row
         End With
@@ -59,25 +59,25 @@ Public Class CUrlInosendoCom
     Private Shared Function PuyoFromInosendo(ByVal puyo As Integer) As Integer
         Select Case puyo
             Case 4
-                Return PuyoSet.Puyo.Color_Red
+                Return EPuyo.Red
             Case 7
-                Return PuyoSet.Puyo.Color_Green
+                Return EPuyo.Green
             Case 5
-                Return PuyoSet.Puyo.Color_Blue
+                Return EPuyo.Blue
             Case 6
-                Return PuyoSet.Puyo.Color_Yellow
+                Return EPuyo.Yellow
             Case 8
-                Return PuyoSet.Puyo.Color_Purple
+                Return EPuyo.Purple
             Case 1
-                Return PuyoSet.Puyo.Color_Suke
+                Return EPuyo.Ojyama
             Case 2
-                Return PuyoSet.Puyo.Color_Nuisance
+                Return EPuyo.Wall
             Case 3
-                Return PuyoSet.Puyo.Color_Iron
+                Return EPuyo.Target
             Case 9
-                Return PuyoSet.Puyo.Color_Empty_FallOff
+                Return EPuyo.SameColor
             Case Else
-                Return PuyoSet.Puyo.Color_Empty
+                Return EPuyo.Hole
         End Select
     End Function
 #End Region
@@ -109,7 +109,7 @@ Public Class CUrlInosendoCom
         With simuData.Field
             For row As Integer = 1 To .Rows
                 For col As Integer = 1 To .Cols
-                    queryString.Append(PuyoToInosendo(.Puyo(col, row)))
+                    queryString.Append(PuyoToInosendo(.Items(col, row)))
                 Next col
             Next row
         End With
@@ -132,23 +132,23 @@ Public Class CUrlInosendoCom
     ''' <returns>inosendo.com形式ぷよ</returns>
     Private Shared Function PuyoToInosendo(ByVal puyo As Integer) As Integer
         Select Case puyo
-            Case PuyoSet.Puyo.Color_Red
+            Case EPuyo.Red
                 Return 4
-            Case PuyoSet.Puyo.Color_Green
+            Case EPuyo.Green
                 Return 7
-            Case PuyoSet.Puyo.Color_Blue
+            Case EPuyo.Blue
                 Return 5
-            Case PuyoSet.Puyo.Color_Yellow
+            Case EPuyo.Yellow
                 Return 6
-            Case PuyoSet.Puyo.Color_Purple
+            Case EPuyo.Purple
                 Return 8
-            Case PuyoSet.Puyo.Color_Suke
+            Case EPuyo.Ojyama
                 Return 1
-            Case PuyoSet.Puyo.Color_Nuisance
+            Case EPuyo.Wall
                 Return 2
-            Case PuyoSet.Puyo.Color_Iron
+            Case EPuyo.Target
                 Return 3
-            Case PuyoSet.Puyo.Color_Empty_FallOff
+            Case EPuyo.SameColor
                 Return 1
             Case Else
                 Return 0

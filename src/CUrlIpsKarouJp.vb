@@ -171,25 +171,25 @@ Public Class CUrlIpsKarouJp
                             Dim index As Integer = (row - 1) * 6 + (col - 1)
                             Select Case puyoString.Substring(index, 1)
                                 Case "1", "r", "R"
-                                    .Puyo(col, row) = PuyoSet.Puyo.Color_Red
+                                    .Items(col, row) = EPuyo.Red
                                 Case "2", "g", "G"
-                                    .Puyo(col, row) = PuyoSet.Puyo.Color_Green
+                                    .Items(col, row) = EPuyo.Green
                                 Case "3", "b", "B"
-                                    .Puyo(col, row) = PuyoSet.Puyo.Color_Blue
+                                    .Items(col, row) = EPuyo.Blue
                                 Case "4", "y", "Y"
-                                    .Puyo(col, row) = PuyoSet.Puyo.Color_Yellow
+                                    .Items(col, row) = EPuyo.Yellow
                                 Case "5", "p", "P"
-                                    .Puyo(col, row) = PuyoSet.Puyo.Color_Purple
+                                    .Items(col, row) = EPuyo.Purple
                                 Case "6", "o", "O", "j", "J"
-                                    .Puyo(col, row) = PuyoSet.Puyo.Color_Suke
+                                    .Items(col, row) = EPuyo.Ojyama
                                 Case "7", "w", "W"
-                                    .Puyo(col, row) = PuyoSet.Puyo.Color_Nuisance
+                                    .Items(col, row) = EPuyo.Wall
                                 Case "8", "t", "T", "i", "I"
-                                    .Puyo(col, row) = PuyoSet.Puyo.Color_Iron
+                                    .Items(col, row) = EPuyo.Target
                                 Case "9", "k", "K"
-                                    .Puyo(col, row) = PuyoSet.Puyo.Color_Empty_FallOff
+                                    .Items(col, row) = EPuyo.SameColor
                                 Case Else
-                                    .Puyo(col, row) = PuyoSet.Puyo.Color_Empty
+                                    .Items(col, row) = EPuyo.Hole
                             End Select
                         Next col
                     Next row
@@ -207,11 +207,11 @@ Public Class CUrlIpsKarouJp
                         If cnt < cCnts Then
                             Dim idx As Integer = DATA_CHARS.IndexOf(fieldString.Substring(cnt, 1))
                             If idx >= 0 Then
-                                field.Puyo(col, row) = idx \ 8
-                                field.Puyo(col + 1, row) = idx Mod 8
+                                field.Items(col, row) = idx \ 8
+                                field.Items(col + 1, row) = idx Mod 8
                             Else
-                                field.Puyo(col, row) = 0
-                                field.Puyo(col + 1, row) = 0
+                                field.Items(col, row) = 0
+                                field.Items(col + 1, row) = 0
                             End If
                         End If
                     Next
@@ -257,15 +257,15 @@ Public Class CUrlIpsKarouJp
                 Case 31 ' 操作中止
                     Dim stopData As New PuyoSet.COrderData()
                     With stopData
-                        .Puyo1 = PuyoSet.Puyo.Color_Empty
-                        .Puyo2 = PuyoSet.Puyo.Color_Empty
+                        .Puyo1 = EPuyo.Hole
+                        .Puyo2 = EPuyo.Hole
                     End With
                     order.Add(stopData)
                     Continue For
                 Case 30 ' 待ち
                     Dim waitData As New PuyoSet.COrderData()
                     With waitData
-                        .Puyo1 = PuyoSet.Puyo.Color_Iron
+                        .Puyo1 = EPuyo.Target
                         .WaitCount = orderDataValue
                     End With
                     order.Add(waitData)
@@ -432,7 +432,7 @@ Public Class CUrlIpsKarouJp
             Dim emptyFlag As Boolean = False
             For j As Integer = 1 To rows
                 For i As Integer = 1 To cols
-                    If .Puyo(i, j) > 7 Then nazoCount = 1
+                    If .Items(i, j) > 7 Then nazoCount = 1
                     If nazoCount = 1 Then Exit For
                 Next
                 If nazoCount = 1 Then Exit For
@@ -443,11 +443,11 @@ Public Class CUrlIpsKarouJp
                     For j As Integer = rows To 1 Step -1
                         puyoLineFlag = False
                         For i As Integer = cols To 1 Step -1
-                            color = .Puyo(i, j)
+                            color = .Items(i, j)
 
-                            If color >= 10 Then color = PuyoSet.Puyo.Color_Empty
+                            If color >= 10 Then color = EPuyo.Hole
 
-                            If puyoLineFlag = False AndAlso color = PuyoSet.Puyo.Color_Empty Then
+                            If puyoLineFlag = False AndAlso color = EPuyo.Hole Then
                                 'ラインが空なら桁数を質問しない
                                 If j < rows AndAlso i = 6 Then fieldString = "." & fieldString
                             Else
@@ -470,8 +470,8 @@ Public Class CUrlIpsKarouJp
                     For row = 1 To rows
                         For mCnt As Integer = 0 To 2
                             Dim col2 As Integer = (mCnt * 2)
-                            Dim col1 = .Puyo(col2 + 1, row)
-                            Dim col3 = .Puyo(col2 + 2, row)
+                            Dim col1 = .Items(col2 + 1, row)
+                            Dim col3 = .Items(col2 + 2, row)
                             If (col1 >= &H8) Then col1 = 0
                             If (col3 >= &H8) Then col3 = 0
                             Dim idx As Integer = (col1 * 8) + col3

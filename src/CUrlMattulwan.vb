@@ -111,7 +111,7 @@ Public Class CUrlMattulwan
             For col As Integer = 1 To cols
                 index = ((row - 1) * cols) + (col - 1)
                 lastChar = puyoList.Item(index)
-                field.Puyo(col, row) = PuyoFromMattulwan(lastChar)
+                field.Items(col, row) = PuyoFromMattulwan(lastChar)
             Next
         Next
 
@@ -185,14 +185,14 @@ Public Class CUrlMattulwan
             Dim lastCount As Integer = 0
             For row As Integer = 1 To rows
                 For col As Integer = 1 To 6
-                    puyo = PuyoToMattulwan(.Puyo(col, row))
+                    puyo = PuyoToMattulwan(.Items(col, row))
                     If puyo <> lastPuyo Then
                         fieldString = AppendFieldString(fieldString, lastPuyo, lastCount)
                         lastCount = 1
                     Else
                         lastCount += 1
                     End If
-                    lastPuyo = PuyoToMattulwan(.Puyo(col, row))
+                    lastPuyo = PuyoToMattulwan(.Items(col, row))
                 Next col
             Next row
             fieldString = AppendFieldString(fieldString, lastPuyo, lastCount)
@@ -219,49 +219,49 @@ Public Class CUrlMattulwan
     Private Shared Function PuyoFromMattulwan(ByVal puyo As String) As Integer
         Select Case puyo
             Case "b"
-                Return PuyoSet.Puyo.Color_Red
+                Return EPuyo.Red
             Case "c"
-                Return PuyoSet.Puyo.Color_Blue
+                Return EPuyo.Blue
             Case "d"
-                Return PuyoSet.Puyo.Color_Yellow
+                Return EPuyo.Yellow
             Case "e"
-                Return PuyoSet.Puyo.Color_Green
+                Return EPuyo.Green
             Case "f"
-                Return PuyoSet.Puyo.Color_Purple
+                Return EPuyo.Purple
             Case "g"
-                Return PuyoSet.Puyo.Color_Suke
+                Return EPuyo.Ojyama
             Case "h"
-                Return PuyoSet.Puyo.Color_Iron
+                Return EPuyo.Target
             Case "i"
-                Return PuyoSet.Puyo.Color_Nuisance
+                Return EPuyo.Wall
             Case "j"
-                Return PuyoSet.Puyo.Color_Suke
+                Return EPuyo.Ojyama
             Case "k"
-                Return PuyoSet.Puyo.Color_Empty_FallOff
+                Return EPuyo.SameColor
             Case Else
-                Return PuyoSet.Puyo.Color_Empty
+                Return EPuyo.Hole
         End Select
     End Function
 
     Private Shared Function PuyoToMattulwan(ByVal puyo As Integer) As String
         Select Case puyo
-            Case PuyoSet.Puyo.Color_Red
+            Case EPuyo.Red
                 Return "b"
-            Case PuyoSet.Puyo.Color_Green
+            Case EPuyo.Green
                 Return "e"
-            Case PuyoSet.Puyo.Color_Blue
+            Case EPuyo.Blue
                 Return "c"
-            Case PuyoSet.Puyo.Color_Yellow
+            Case EPuyo.Yellow
                 Return "d"
-            Case PuyoSet.Puyo.Color_Purple
+            Case EPuyo.Purple
                 Return "f"
-            Case PuyoSet.Puyo.Color_Suke
+            Case EPuyo.Ojyama
                 Return "g"
-            Case PuyoSet.Puyo.Color_Iron
+            Case EPuyo.Target
                 Return "h"
-            Case PuyoSet.Puyo.Color_Nuisance
+            Case EPuyo.Wall
                 Return "i"
-            Case PuyoSet.Puyo.Color_Empty_FallOff
+            Case EPuyo.SameColor
                 Return "k"
             Case Else
                 Return "a"

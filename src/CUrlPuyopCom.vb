@@ -116,7 +116,7 @@ Public Class CUrlPuyopCom
                                 Case "9" : pval = 7
                                 Case Else : pval = 1
                             End Select
-                            .Item(col, row) = pval
+                            .Items(col, row) = pval
                         Next
                     Next
                 End With
@@ -145,12 +145,12 @@ Public Class CUrlPuyopCom
 
                                     ' Each character holds two cells as value = left * 8 + right,
                                     ' so "a" (10) gives 1 and 2; cells are limited to 0..7.
-                                    .Item(mycol * 2 + 1, myrow) = (tmp \ 8)
-                                    .Item(mycol * 2 + 2, myrow) = (tmp Mod 8)
+                                    .Items(mycol * 2 + 1, myrow) = (tmp \ 8)
+                                    .Items(mycol * 2 + 2, myrow) = (tmp Mod 8)
 
                                 Else
-                                    .Item(mycol * 2 + 1, myrow) = 0
-                                    .Item(mycol * 2 + 2, myrow) = 0
+                                    .Items(mycol * 2 + 1, myrow) = 0
+                                    .Items(mycol * 2 + 2, myrow) = 0
                                 End If
                             Else
                                 'データ計算上限を超過した
@@ -341,7 +341,7 @@ Public Class CUrlPuyopCom
             For col As Integer = 1 To c
                 ' Values above 6 force the one-character-per-cell "=" form; otherwise two cells
                 ' share a character.
-                If field.Item(col, row) > 6 Then
+                If field.Items(col, row) > 6 Then
                     useSimpleType = 1
                 End If
                 If useSimpleType = 1 Then Exit For
@@ -354,7 +354,7 @@ Public Class CUrlPuyopCom
                 Dim zflag As Boolean = False
                 For row As Integer = 1 To r
                     For col As Integer = 1 To c
-                        Dim pv As Integer = field.Item(col, row)
+                        Dim pv As Integer = field.Items(col, row)
                         Dim tmp As String
                         Select Case pv
                             Case 0 : tmp = "0"
@@ -392,8 +392,8 @@ Public Class CUrlPuyopCom
 
                     For localBase = 0 To 2
                         tmp = (localBase * 2)
-                        c1 = field.Item(tmp + 1, row)
-                        c2 = field.Item(tmp + 2, row)
+                        c1 = field.Items(tmp + 1, row)
+                        c2 = field.Items(tmp + 2, row)
                         If c1 >= 8 Then c1 = 0
                         If c2 >= 8 Then c2 = 0
                         'pairchar

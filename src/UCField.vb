@@ -278,7 +278,7 @@ Public Class UCField
 				Else
 					r1 = Me.pic.GetFieldRect()
 				End If
-				Dim r2 As Rectangle = Me.pic.GetPuyoRect(.Item(col, row))
+				Dim r2 As Rectangle = Me.pic.GetPuyoRect(.Items(col, row))
 				Dim px As Integer, py As Integer
 				px = col * puyoSize
 				' Hidden rows are shifted up out of view and the top margin is added. With

@@ -14,7 +14,7 @@ Public Class frmSimuOjyamaFall
         ' The order starts empty: a base count and added value of 0 until a count is chosen or
         ' text is entered.
         With mOrderData
-            .Puyo1 = PuyoImg.ePuyoImg.Jyama
+            .Puyo1 = EPuyo.Ojyama
             .BaseCount = 0
             .AddValue = 0
         End With
