@@ -800,7 +800,7 @@ Public Class frmMDIChildBase
                     Case .ClearField.keyCodeExists(keyData)
                         isDone = True
                         Me.EditClearField(True)
-                    Case .ClearOperation.keyCodeExists(keyData)
+                    Case .ClearOrder.keyCodeExists(keyData)
                         isDone = True
                         Me.EditClearOrder(True)
                     Case .ChangeOrderCount.keyCodeExists(keyData)
@@ -1206,6 +1206,9 @@ Public Class frmMDIChildBase
                     Case .OrderVisible.keyCodeExists(keyData)
                         isDone = True
                         Me.ChangeOrderVisible(Not Me.mOrderVisible)
+                    Case .SetFirst.keyCodeExists(keyData)
+                        isDone = True
+                        Me.SimuSetFirst()
                 End Select
             End With
         End If
