@@ -179,6 +179,21 @@ Public Class UCSelect
         mMouseDownPoint = mMousePoint
     End Sub
 
+    Private Sub pic_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Dim point As Point = GetPoint(e.X, e.Y)
+        ' ボタンを押している間は、押した項目の上にあるときだけ追従する
+        If Not mMouseDown OrElse mMouseDownPoint = point Then
+            mMousePoint = point
+        Else
+            mMousePoint = New Point(-1, -1)
+            mMouseDownPoint = New Point(-1, -1)
+        End If
+    End Sub
+
+    Private Sub pic_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+        mMousePoint = New Point(-1, -1)
+    End Sub
+
     Private Sub pic_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pic.MouseUp
         ' Only a press that started on this control counts. The flag is cleared for every button,
         ' not only the left one.
