@@ -186,13 +186,13 @@ Public Class CFileText
 
         Try
             Using stream As New FileStream(filePath, FileMode.Open)
-                Dim bytesData As Byte() = New Byte(CInt(stream.Length)) {}
+                Dim bytesData As Byte() = New Byte(CInt(stream.Length) - 1) {}
 
                 stream.Read(bytesData, 0, bytesData.Length)
 
                 ' fixFlag is True here, so a byte-order mark or JIS escape ends the guessing
-                ' early.
-                Return GetTextEncoding(bytesData, True).GetString(bytesData)
+                ' early. The byte-order mark itself is not part of the text.
+                Return GetTextEncoding(bytesData, True).GetString(bytesData).TrimStart(ChrW(&HFEFF))
             End Using
         Catch ex As Exception
             Return ""

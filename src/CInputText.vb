@@ -100,6 +100,11 @@ Public Class CInputText
             Else
                 Select Case dataMode
                     Case EDataMode.Field
+                        ' "N個消し" sets the erase count and is not a board row.
+                        If line.IndexOf(TEXT_ERASE_COUNT) >= 0 Then
+                            simuData.EraseCount = CInt(Val(line))
+                            Continue For
+                        End If
                         ' The count includes blank and non-row lines and is checked before the
                         ' increment, so at most fieldLineMax + 1 lines are examined across all
                         ' field sections. Later lines are skipped, including any goal line.
@@ -436,8 +441,8 @@ Public Class CInputText
         End With
 
         ' The left column is stripped only if every non-empty row starts with empty or wall and at
-        ' least one row has 8 or more cells. Example: "壁rgbyp.壁" becomes "rgbyp.壁", and only its
-        ' first six cells are used.
+        ' least one row has 8 or more cells, and then only from rows wider than the field. Example:
+        ' "壁rgbyp.壁" becomes "rgbyp.壁", and only its first six cells are used.
         Dim cnvOK As Boolean = True
         Dim sideWall As Boolean = False
         For Each lineList As List(Of Integer) In fieldLineList
@@ -456,7 +461,7 @@ Public Class CInputText
             If sideWall Then
                 For Each lineList As List(Of Integer) In fieldLineList
 
-                    If lineList.Count > 0 Then
+                    If lineList.Count > field.Cols Then
                         lineList.RemoveAt(0)
                     End If
                 Next
