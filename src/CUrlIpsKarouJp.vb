@@ -347,7 +347,8 @@ Public Class CUrlIpsKarouJp
             Dim c As Integer = DATA_CHARS.IndexOf(s)
             With simuData
                 Select Case i
-                    Case 0
+                    Case 1
+                        ' EncodeCondition writes "0" first, then the erase count.
                         .EraseCount = c
                         If .EraseCount <= 0 Then .EraseCount = 4
                 End Select

@@ -48,7 +48,7 @@ Public Class CUrlPuyopCom
             data = queryString.Split("_".ToCharArray)
             If data.Length >= 1 Then
                 '開始フィールドデコード
-                .StartField = DecodeField(data(0), .StartField)
+                .StartField = DecodeField(data(0).Split("-".ToCharArray)(0), .StartField)
             End If
             If data.Length >= 2 Then
                 '手順リストのデコード

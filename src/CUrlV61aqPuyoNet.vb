@@ -60,7 +60,7 @@ Public Class CUrlV61aqPuyoNet
         '----------------------------------------------------
         Dim ary() As String = Split(url, "?")
         Dim Query As String
-        If 0 < ary.Length Then
+        If 1 < ary.Length Then
             ' The text after the last "?" is taken as the query, so the "??" written by EncodeURL
             ' yields the part after the second mark.
             Query = ary(ary.Length - 1)
