@@ -208,15 +208,16 @@ Public Class CFileDpf
                   dpfData(dataNo + 1) = CByte((.Col * &H10 + .Direction) Mod &H100)
                 Case 7
                   '回転方向無指定(DPFでは回転方向に関係なく左回転)
-                  dpfData(dataNo + 1) = CByte((.Col * &H10 + .Direction) Mod &H100)
+                  ' The reader maps the stored 1, 2 and 4 back to the flags 1, 2 and 3.
+                  dpfData(dataNo + 1) = CByte((.Col * &H10 + If(.Direction = 3, 4, .Direction)) Mod &H100)
                 Case Else
                   '未指定
                   dpfData(dataNo + 1) = 0
               End Select
             Case 6
-              ' This mirrors the read side: Col and BaseCount go in the nibbles and AddValue goes
-              ' in the second byte.
-              dpfData(dataNo) = CByte((.Col * &H10 + .BaseCount) Mod &H100)
+              ' This mirrors the read side: the ojama colour (6) and BaseCount go in the nibbles
+              ' and AddValue goes in the second byte.
+              dpfData(dataNo) = CByte((GetDPFColorNoFromPuyoData(.Puyo1) * &H10 + .BaseCount) Mod &H100)
               dpfData(dataNo + 1) = CByte(.AddValue Mod &H100)
             Case Else
               '未指定
