@@ -336,7 +336,7 @@ Public Class CFormSettings
         End With
 
         With Me.FormOutputHtml
-            element = Me.GetElementForm(root, "output_html", Me.FormOutputHtml)
+            element = Me.GetElementFormFile(root, "output_html", Me.FormOutputHtml)
         End With
 
         With Me.FormOutputHtmlSettings
@@ -536,7 +536,7 @@ Public Class CFormSettings
             End With
             With Me.FormSimuRandomOrder
                 wr.WriteStartElement("simu_random_order")
-                Me.WriteElementForm(wr, Me.FormSimuRandomOrder)
+                Me.WriteElementFormFile(wr, Me.FormSimuRandomOrder)
                 wr.WriteEndElement()
             End With
             With Me.FormSimuOjyamaFall

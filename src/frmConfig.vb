@@ -390,6 +390,9 @@ Public Class frmConfig
                 'HTML出力設定を取得
                 .OutputHtmlList = Me.ucOutputHtmlList.GetOutputHtmlList()
                 App.FormSettings.FormOutputHtml.SelectedIndex = Me.ucOutputHtmlList.SelectedIndex
+                If App.FormSettings.FormOutputHtml.SelectedIndex < 0 Then
+                    App.FormSettings.FormOutputHtml.SelectedIndex = 0
+                End If
             End With
 
             'ぷよシミュサイト
