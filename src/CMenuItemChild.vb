@@ -175,7 +175,7 @@ Public Class CMenuItemChild
                 If isNazoMode Then
                     '＜なぞぷよ固有＞
                     .Add(MakeToolStripMenuItem("クリア条件設定(&Q)...", frm, EActionType.NazoSettings, True))
-                    .Add(MakeToolStripMenuItem("なぞぷよ解答探索(&A)...", frm, EActionType.NazoCheckAnswer, False))
+                    .Add(MakeToolStripMenuItem("なぞぷよ解答探索(&A)...", frm, EActionType.NazoCheckAnswer, True))
                 End If
             End If
 

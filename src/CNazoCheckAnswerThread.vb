@@ -103,7 +103,7 @@ Partial Friend Class CNazoCheckAnswerThread
         ' mProgressStatus must be sized before GetProgressMax reads it. A count of 0 gives an
         ' empty array and a maximum of 1.
         Dim cntOrder As Integer = mSimuData.Order.Count
-        ReDim Me.mProgressStatus(mSimuData.Order.Count - 1)
+        InitProgressStatus(mSimuData.Order)
         mProgressMax = GetProgressMax(mSimuData.Order, mProgressMaxOrderIndex)
         mProgressValue = 0
 
