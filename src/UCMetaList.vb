@@ -74,11 +74,9 @@ Public Class UCMetaList
     Public Sub SetMetaList(ByVal metaList As CMetaList)
         ' Replaces every row, keeping the list order.
         dg.Rows.Clear()
-        Dim i As Integer
+        ' Each row is added with its values in one call, so no cell edit is open while filling.
         For Each meta As CMeta In metaList
-            i = dg.Rows.Add
-            dg.Rows(i).Cells(0).Value = meta.Name
-            dg.Rows(i).Cells(1).Value = meta.Value
+            dg.Rows.Add(meta.Name, meta.Value)
         Next
 
         dg.CurrentCell = Nothing
