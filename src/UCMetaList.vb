@@ -74,10 +74,15 @@ Public Class UCMetaList
     Public Sub SetMetaList(ByVal metaList As CMetaList)
         ' Replaces every row, keeping the list order.
         dg.Rows.Clear()
-        ' Each row is added with its values in one call, so no cell edit is open while filling.
+        ' The rows are made with their values first and added in one call, so no cell edit is
+        ' open while filling.
+        Dim rows As New List(Of DataGridViewRow)
         For Each meta As CMeta In metaList
-            dg.Rows.Add(meta.Name, meta.Value)
+            Dim row As New DataGridViewRow()
+            row.CreateCells(dg, meta.Name, meta.Value)
+            rows.Add(row)
         Next
+        dg.Rows.AddRange(rows.ToArray())
 
         dg.CurrentCell = Nothing
     End Sub
