@@ -426,8 +426,6 @@ Public Function ActionErase(ByVal Nazo As CNazo) As Boolean
  Dim colorFlag(5) As Integer
  Dim typeCount As Integer = 0
 
- Dim samePlace As Integer = 0
-
  ' Same group search as CheckErase. Here 3 marks a 9 that became a 6 in this step.
  Dim field As CField = New CField()
  Dim flagErase As Boolean = False
