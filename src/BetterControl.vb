@@ -35,35 +35,47 @@ Public Class LBLNazoInfo
         ' the same bold blue style.
         If nazo.CompleteFlag = True Then
 
-            Me.Font = New Font( _
-                Me.Font, FontStyle.Bold)
+            SetFontStyle(FontStyle.Bold)
 
             Me.ForeColor = Color.Red
 
         ElseIf nazo.LoseFlag = True Then
 
-            Me.Font = New Font( _
-                Me.Font, FontStyle.Bold)
+            SetFontStyle(FontStyle.Bold)
 
             Me.ForeColor = Color.Blue
 
         ElseIf nazo.ErrorFlag = True Then
 
-            Me.Font = New Font( _
-                Me.Font, FontStyle.Bold)
+            SetFontStyle(FontStyle.Bold)
 
             Me.ForeColor = Color.Blue
 
         Else
 
-            Me.Font = New Font( _
-                Me.Font, FontStyle.Regular)
+            SetFontStyle(FontStyle.Regular)
 
             Me.ForeColor = Color.Black
 
         End If
 
         Text = nazo.GetNazoInfo()
+
+    End Sub
+
+    Private mOwnFont As Font
+
+    Private Sub SetFontStyle(ByVal style As FontStyle)
+
+        Dim oldFont As Font = mOwnFont
+        mOwnFont = New Font(Me.Font, style)
+        Me.Font = mOwnFont
+
+        If oldFont IsNot Nothing Then
+
+            oldFont.Dispose()
+
+        End If
 
     End Sub
 
