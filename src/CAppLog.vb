@@ -112,15 +112,15 @@ Public Class CAppLog
         RaiseEvent AppLogCleared(Me, New System.EventArgs)
     End Sub
     Public Overloads Sub Add(ByVal message As String)
-        mNo += 1
-        ' This zero-padded, fixed-width format sorts in time order as a plain string, which
-        ' GetOldestLogData relies on.
-        Dim dt As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
-        Dim logData As New CLogData(mNo, dt, message)
-        ' The overload below runs inside this lock, so trimming, the file write and the
-        ' AppLogAdded handlers all run while it is held. Monitor locks are reentrant, so the
-        ' nested SyncLocks do not block.
         SyncLock Me
+            mNo += 1
+            ' This zero-padded, fixed-width format sorts in time order as a plain string, which
+            ' GetOldestLogData relies on.
+            Dim dt As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim logData As New CLogData(mNo, dt, message)
+            ' The overload below runs inside this lock, so trimming, the file write and the
+            ' AppLogAdded handlers all run while it is held. Monitor locks are reentrant, so the
+            ' nested SyncLocks do not block.
             Me.Add(logData)
         End SyncLock
     End Sub
