@@ -24,6 +24,7 @@ Public Class CBitmap
          ByRef psfi As SHFILEINFO, _
          ByVal cbFileInfo As Integer, _
          ByVal uFlags As Integer) As IntPtr
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
     Private Const SHGFI_ICON As Integer = &H100
     Private Const SHGFI_LARGEICON As Integer = &H0
     Private Const SHGFI_SMALLICON As Integer = &H1
@@ -63,7 +64,9 @@ Public Class CBitmap
                 ' Image files are decoded directly. If decoding throws, or for any other
                 ' extension, the shell icon of the file is used instead.
                 Case IMAGE_FILE_EXT, ".jpg", ".gif", ".png", ".ico"
-                    Return CreateBitmap(width, height, New Bitmap(filePath))
+                    Using src As New Bitmap(filePath)
+                        Return CreateBitmap(width, height, src)
+                    End Using
             End Select
         Catch ex As Exception
         End Try
@@ -78,7 +81,9 @@ Public Class CBitmap
             End If
             ' If the shell gives no icon, bmp is Nothing and a blank bitmap of the requested size
             ' is returned, not Nothing.
-            Return CreateBitmap(width, height, bmp)
+            Using bmp
+                Return CreateBitmap(width, height, bmp)
+            End Using
         Catch ex As Exception
             Return Nothing
         End Try
@@ -90,8 +95,13 @@ Public Class CBitmap
         hImg = SHGetFileInfo(filePath, 0, shfi, Marshal.SizeOf(shfi), SHGFI_ICON)
         ' With SHGFI_ICON, a zero return means no icon was found and shfi.hIcon is not set.
         If Not hImg.Equals(IntPtr.Zero) Then
-            Dim fileIcon As Icon = Icon.FromHandle(shfi.hIcon)
-            Return fileIcon.ToBitmap
+            Using fileIcon As Icon = Icon.FromHandle(shfi.hIcon)
+                Try
+                    Return fileIcon.ToBitmap
+                Finally
+                    DestroyIcon(shfi.hIcon)
+                End Try
+            End Using
         End If
         Return Nothing
     End Function
@@ -101,8 +111,13 @@ Public Class CBitmap
         Dim shfi As New SHFILEINFO
         hImg = SHGetFileInfo(filePath, 0, shfi, Marshal.SizeOf(shfi), SHGFI_ICON Or SHGFI_SMALLICON)
         If Not hImg.Equals(IntPtr.Zero) Then
-            Dim fileIcon As Icon = Icon.FromHandle(shfi.hIcon)
-            Return fileIcon.ToBitmap
+            Using fileIcon As Icon = Icon.FromHandle(shfi.hIcon)
+                Try
+                    Return fileIcon.ToBitmap
+                Finally
+                    DestroyIcon(shfi.hIcon)
+                End Try
+            End Using
         End If
         Return Nothing
     End Function
