@@ -115,7 +115,7 @@ Public Class CColorData
 
             Using access As New CBitmapAccess(bmp)
                 With access
-                    .BeginAccess()
+                    .BeginAccess(Imaging.ImageLockMode.ReadOnly)
                     For y As Integer = 0 To mHeight - 1
                         For x As Integer = 0 To mWidth - 1
                             mItems(x, y) = .GetPixel(x, y)
@@ -224,9 +224,13 @@ Public Class CColorData
         End Sub
 
         Public Sub BeginAccess()
+            BeginAccess(Imaging.ImageLockMode.ReadWrite)
+        End Sub
+
+        Friend Sub BeginAccess(ByVal mode As Imaging.ImageLockMode)
             ' The bits are locked as 24-bit RGB whatever the bitmap's own format, so each pixel is
             ' 3 bytes and any alpha is not carried through.
-            mImage = mBitmap.LockBits(New Rectangle(0, 0, mBitmap.Width, mBitmap.Height), Imaging.ImageLockMode.ReadWrite, Imaging.PixelFormat.Format24bppRgb)
+            mImage = mBitmap.LockBits(New Rectangle(0, 0, mBitmap.Width, mBitmap.Height), mode, Imaging.PixelFormat.Format24bppRgb)
         End Sub
 
         Public Sub EndAccess()
