@@ -182,7 +182,7 @@ Public Class CColorInfoData
 
 			Using bma As New CColorData.CBitmapAccess(bmp)
 				With bma
-					.BeginAccess()
+					.BeginAccess(Imaging.ImageLockMode.ReadOnly)
 					For y = 0 To mHeight - 1
 						For x = 0 To mWidth - 1
 							Me.Item(x, y).Color = .GetPixel(x, y)
@@ -214,6 +214,7 @@ Public Class CColorInfoData
 				' Every cell gets a fresh instance, so references taken earlier no longer belong
 				' to the grid.
 				mItems(x, y) = New CColorInfo
+				mItems(x, y).Color = color
 			Next
 		Next
 
@@ -252,8 +253,8 @@ Public Class CColorInfoData
 	''' ビットマップにします。
 	''' </summary>
 	Public Function ToBitmap(ByVal width As Integer, ByVal height As Integer) As Bitmap
-		' A non-positive size returns a 1×1 bitmap.
-		If width > 0 AndAlso height > 0 Then
+		' A non-positive size or an empty grid returns a 1×1 bitmap.
+		If width > 0 AndAlso height > 0 AndAlso mWidth > 0 AndAlso mHeight > 0 Then
 			Dim bmp As New Bitmap(width, height)
 
 			Dim x, y As Integer
