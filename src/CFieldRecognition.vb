@@ -1613,6 +1613,7 @@ Public Class CFieldRecognition
         ' classifies, in Right mode, as the right color.
         While True
             Dim ciGAdd As CColorInfoGroup = Nothing
+            Dim ciGAddR As CColorInfoGroup = Nothing
             Dim rangeL As Double = 361.0
             Dim rangeR As Double = 361.0
             For Each ciG As CColorInfoGroup In ciGroupList
@@ -1630,12 +1631,12 @@ Public Class CFieldRecognition
                     ' is min(10, 370) = 10.
                     work = Math.Min(Math.Abs(curHueR - .HueMax), Math.Abs((curHueR + 360.0) - .HueMax))
                     If toColorNo = puyoR AndAlso rangeR > work Then
-                        ciGAdd = ciG
+                        ciGAddR = ciG
                         rangeR = work
                     End If
                 End With
             Next ciG
-            If ciGAdd IsNot Nothing Then
+            If ciGAdd IsNot Nothing OrElse ciGAddR IsNot Nothing Then
                 Dim cgL As CColorInfoGroup = RetGroups(puyoL)
                 Dim cgR As CColorInfoGroup = RetGroups(puyoR)
                 If cgL Is Nothing AndAlso cgR IsNot Nothing AndAlso cgR.HueMin - curHueR >= 20 Then
@@ -1657,6 +1658,7 @@ Public Class CFieldRecognition
                     colorGroupLists(puyoL).Add(ciGAdd)
                     curHue = cgL.HueMax
                 Else
+                    ciGAdd = ciGAddR
                     If cgR Is Nothing Then
                         cgR = New CColorInfoGroup
                         RetGroups(puyoR) = cgR
