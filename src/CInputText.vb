@@ -131,6 +131,7 @@ Public Class CInputText
                                 ' and is appended below, so pairs gathered while the board was
                                 ' still being read are dropped once the board ends.
                                 kumiPuyoList.Clear()
+                                isKumiPuyoComplete = False
                             End If
                         End If
                         If isKumiPuyoComplete = False Then
