@@ -230,7 +230,7 @@ Public Class CMenuItemChild
                 .Add(MakeToolStripMenuItem("再生(&1)", frm, EActionType.ActionViewPlay1, True))
                 .Add(MakeToolStripMenuItem("２倍速再生(&2)", frm, EActionType.ActionViewPlay2, True))
                 .Add(MakeToolStripMenuItem("４倍速再生(&3)", frm, EActionType.ActionViewPlay4, True))
-                .Add(MakeToolStripMenuItem("８倍速再生(&3)", frm, EActionType.ActionViewPlay8, True))
+                .Add(MakeToolStripMenuItem("８倍速再生(&4)", frm, EActionType.ActionViewPlay8, True))
             End If
 
             .Add("-")
