@@ -40,7 +40,7 @@ Public Class COrder
         Dim deleteCount As Integer = Count - 999
         Dim j As Integer
         For j = 1 To deleteCount
-            result = Me(j)
+            result = Me(Count - 1)
             RemoveAt(Count - 1)
         Next
         Return result
