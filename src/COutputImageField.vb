@@ -113,7 +113,7 @@ Public Class COutputImageField
                             Dim srcRect As Rectangle = GetPuyoRect(6)
                             ' This sprite is placed at a fixed strip column 3 and ignores
                             ' OperationCol.
-                            Dim drawRect As Rectangle = New Rectangle(3 * size, 1 * size, srcRect.Width, srcRect.Height)
+                            Dim drawRect As Rectangle = New Rectangle(nextOffsetX + 3 * size, 1 * size, srcRect.Width, srcRect.Height)
                             g.DrawImage(mChip.Bitmap, drawRect, srcRect, GraphicsUnit.Pixel)
 
                     End Select
