@@ -106,8 +106,8 @@ Public Class CRandomOrder
         End With
 
         Shuffle(colors)
-        ' Keeps a random subset of at most UseColor colors.
-        While (colors.Count > 0 AndAlso colors.Count > Me.UseColor)
+        ' Keeps a random subset of at most UseColor colors, and never fewer than one.
+        While (colors.Count > 1 AndAlso colors.Count > Me.UseColor)
             colors.RemoveAt(0)
         End While
 
@@ -177,8 +177,8 @@ Public Class CRandomOrder
         lng = list.Count
 
         For i As Integer = 0 To (lng - 1)
-            ' Swaps each position with one picked from the whole list.
-            n = App.Random.Next(0, lng)
+            ' Swaps each position with one picked from it or the positions after it.
+            n = App.Random.Next(i, lng)
             t = list(i)
             list(i) = list(n)
             list(n) = t
