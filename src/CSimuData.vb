@@ -304,6 +304,7 @@ Public Class CSimuData
     Public Sub Clear()
         ' Mode, EraseCount, MetaList and the display texts are kept across Clear.
         mStartField = New CField
+        mStartField.EraseCount = mEraseCount
         mField = mStartField.Copy()
         mOrderList = New COrderList
         mOrderList.Add(New COrder)
