@@ -58,7 +58,8 @@ Public Class CWeb
                 ' Process.Start opens the URL through the shell association.
                 If Not .DefaultBrowser AndAlso _
                    My.Computer.FileSystem.FileExists(.FilePath) Then
-                    StartApplication(.FilePath, .Command.Replace("{url}", url), throwError)
+                    Using pc As Process = StartApplication(.FilePath, .Command.Replace("{url}", url), throwError)
+                    End Using
 
                 Else
                     '----------------------
