@@ -251,6 +251,8 @@ Public Class App
                 Dim newPath = GetBackupFilePath(count, no + 1, filePath)
                 If newPath.Length > 0 Then
                     File.Move(destPath, newPath)
+                Else
+                    Return ""
                 End If
             End If
             Return destPath
