@@ -6,6 +6,15 @@ Imports System.Drawing.Drawing2D
 Public Class LBLQuestInfo
     Inherits Label
 
+    Private mOwnFont As Font
+
+    Private Sub SetFontStyle(ByVal style As FontStyle)
+        Dim oldFont As Font = mOwnFont
+        mOwnFont = New Font(Me.Font, style)
+        Me.Font = mOwnFont
+        If oldFont IsNot Nothing Then oldFont.Dispose()
+    End Sub
+
     Private mSimuData As CSimuData
 
     Public ReadOnly Property SimuData() As CSimuData
@@ -26,16 +35,16 @@ Public Class LBLQuestInfo
         ' Bold red marks a clear, bold blue a lose or error, and regular black shows ongoing
         ' progress.
         If quest.CompleteFlag = True Then
-            Me.Font = New Font(Me.Font, FontStyle.Bold)
+            SetFontStyle(FontStyle.Bold)
             Me.ForeColor = Color.Red
         ElseIf quest.LoseFlag = True Then
-            Me.Font = New Font(Me.Font, FontStyle.Bold)
+            SetFontStyle(FontStyle.Bold)
             Me.ForeColor = Color.Blue
         ElseIf quest.ErrorFlag = True Then
-            Me.Font = New Font(Me.Font, FontStyle.Bold)
+            SetFontStyle(FontStyle.Bold)
             Me.ForeColor = Color.Blue
         Else
-            Me.Font = New Font(Me.Font, FontStyle.Regular)
+            SetFontStyle(FontStyle.Regular)
             Me.ForeColor = Color.Black
         End If
 
