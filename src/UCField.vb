@@ -525,8 +525,9 @@ Public Class UCField
 				Case Else
 			End Select
 
-			' A click is reported only when the release cell matches the stored pressed cell.
-			If Me.mMouseDownCol = Me.mMouseCol AndAlso Me.mMouseDownRow = Me.mMouseRow Then
+			' A click is reported only when the pressed cell is still valid and the release cell
+			' matches it.
+			If Me.mMouseDownCol <> -1 AndAlso Me.mMouseDownCol = Me.mMouseCol AndAlso Me.mMouseDownRow = Me.mMouseRow Then
 				RaiseEvent FieldMouseClick(Me, New FieldMouseEventArgs(e, Me.mMouseDownCol, Me.mMouseDownRow))
 			End If
 		End If
