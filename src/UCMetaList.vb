@@ -43,7 +43,7 @@ Public Class UCMetaList
             ' is then selected so the moved row stays highlighted.
             dg.Rows.Remove(current)
             dg.Rows.Insert(i - 1, current)
-            dg.Rows(i - 1).Cells(1).Selected = True
+            dg.CurrentCell = dg.Rows(i - 1).Cells(1)
         End If
         dg.Focus()
     End Sub
@@ -59,7 +59,7 @@ Public Class UCMetaList
         If i < dg.Rows.Count - 1 Then
             dg.Rows.Remove(current)
             dg.Rows.Insert(i + 1, current)
-            dg.Rows(i + 1).Cells(1).Selected = True
+            dg.CurrentCell = dg.Rows(i + 1).Cells(1)
         End If
         dg.Focus()
     End Sub
