@@ -1208,7 +1208,7 @@ Partial Public Class UCOrder
                 Case 0, 1
                     xx = chip * (2 + i) + 6
                 Case Else
-                    xx = chip * (2 + i) + 9
+                    xx = chip * (2 + i) + 10
             End Select
             If xx < x AndAlso x <= xx + chip Then
                 Return i
