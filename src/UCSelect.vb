@@ -223,7 +223,7 @@ Public Class UCSelect
         If Me.BackColor <> SystemColors.Control Then Me.BackColor = SystemColors.Control
         Using g As Graphics = pic.AutoGraphics
             Dim drawSize As Integer = pic.DrawSize
-            Dim pen As New Pen(Color.Black)
+            Dim pen As Pen = Pens.Black
             Dim x, y As Integer
             ' The box borders are drawn without a pixel offset and before the chips, so the chips
             ' paint over them.
