@@ -210,7 +210,8 @@ Public Class UCSelectImage
         Set(ByVal value As QuadrangleF)
             ' The quad is kept by reference, not copied.
             mSelectQuadData = value
-            Draw(value)
+            mSelectQuadView = GetSelectQuadView(value)
+            Draw(mSelectQuadView)
         End Set
     End Property
 
@@ -340,6 +341,7 @@ Public Class UCSelectImage
         ' Cropping replaces mSource and mBitmap but not mRestore, so RestoreBitmap can still
         ' return to the full picture. The selection is cleared.
         Me.SetSourceBitmap(newBitmap)
+        newBitmap.Dispose()
 
 
         RaiseEvent BitmapClipped(Me, New System.EventArgs)
@@ -358,7 +360,7 @@ Public Class UCSelectImage
     ''' <param name="quad">コピー範囲</param>
     ''' <returns>コピー結果</returns>
     Public Function Extraction(ByVal source As CColorData, ByVal quad As QuadrangleF, ByVal size As Size) As CColorData
-        Return Extraction(ColorData, quad, size, New Padding(0))
+        Return Extraction(source, quad, size, New Padding(0))
     End Function
 
     ''' <summary>一部をピクセル単位で抽出する</summary>
@@ -888,6 +890,10 @@ Public Class UCSelectImage
                                    ByVal y As Integer) As ESelectMode
 
         With quad
+
+            If .IsClear Then
+                Return ESelectMode.None
+            End If
 
             Dim cornerSize As Integer = mCornerSize
 
