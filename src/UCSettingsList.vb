@@ -320,7 +320,7 @@ Public Class UCSettingsList
         If index > 0 Then
             dg.Rows.Remove(row)
             dg.Rows.Insert(index - 1, row)
-            dg.Rows(index - 1).Cells(0).Selected = True
+            dg.CurrentCell = dg.Rows(index - 1).Cells(0)
         End If
         dg.Focus()
     End Sub
@@ -338,7 +338,7 @@ Public Class UCSettingsList
         If index < dg.Rows.Count - 1 Then
             dg.Rows.Remove(row)
             dg.Rows.Insert(index + 1, row)
-            dg.Rows(index + 1).Cells(0).Selected = True
+            dg.CurrentCell = dg.Rows(index + 1).Cells(0)
         End If
         dg.Focus()
     End Sub
