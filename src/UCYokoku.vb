@@ -54,7 +54,7 @@ Public Class UCYokoku
             Dim draw_size As Integer = pic.DrawSize
 
             ' The number of icons that fit; any further icons are dropped.
-            Dim w As Integer = pic.Width \ ChipSize
+            Dim w As Integer = pic.Width \ draw_size
 
             Dim x As Integer = 0
 
