@@ -594,7 +594,7 @@ Public Class frmConfig
                 ' and Tag move with it.
                 .Rows.Remove(current)
                 .Rows.Insert(index - 1, current)
-                .Rows(index - 1).Cells(0).Selected = True
+                .CurrentCell = .Rows(index - 1).Cells(0)
             End If
             .Focus()
         End With
@@ -615,7 +615,7 @@ Public Class frmConfig
             If index < .Rows.Count - 1 Then
                 .Rows.Remove(current)
                 .Rows.Insert(index + 1, current)
-                .Rows(index + 1).Cells(0).Selected = True
+                .CurrentCell = .Rows(index + 1).Cells(0)
             End If
             .Focus()
         End With
