@@ -402,9 +402,14 @@ Public Class frmDataFileList
     End Function
 
     Private Function DeleteDataFile(ByVal dataFileList As List(Of CDataFile)) As Boolean
-        Try
-            For Each dataFile As CDataFile In dataFileList
-                ' Remove the row before deleting its file. Exit For is needed because the loop
+        Dim result As Boolean = True
+        For Each dataFile As CDataFile In dataFileList
+            Try
+                ' This single-argument overload deletes permanently and does not use the recycle
+                ' bin.
+                My.Computer.FileSystem.DeleteFile(dataFile.FilePath)
+
+                ' Remove the row after deleting its file. Exit For is needed because the loop
                 ' must stop enumerating dg.Rows right after Remove changes that collection.
                 For Each row As DataGridViewRow In dg.Rows
                     If row.Tag Is dataFile Then
@@ -412,16 +417,14 @@ Public Class frmDataFileList
                         Exit For
                     End If
                 Next
-
-                ' This single-argument overload deletes permanently and does not use the recycle
-                ' bin.
-                My.Computer.FileSystem.DeleteFile(dataFile.FilePath)
-            Next
-        Catch ex As Exception
-            ' Stops at the first failure. Files already handled stay deleted, and the current
-            ' file's row is already gone from the grid.
-            Return False
-        End Try
+            Catch ex As Exception
+                ' A file that cannot be deleted keeps its row, and the remaining files are still
+                ' processed.
+                MessageBox.Show(ex.Message, App.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                result = False
+            End Try
+        Next
+        Return result
     End Function
 
     Private Sub UpdateDataFileList(ByVal dataFileList As List(Of CDataFile))
