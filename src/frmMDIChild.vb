@@ -954,7 +954,7 @@ Public Class frmMDIChild
         If Me.timAutoPlay.Enabled Then
             '一時停止
             Me.timAutoPlay.Enabled = False
-        ElseIf Me.timAutoPlay.Interval > 0 Then
+        ElseIf Me.mAutoPlayInterval > 0 Then
             '一時停止解除
             Me.timAutoPlay.Enabled = True
         End If
@@ -1196,7 +1196,7 @@ Public Class frmMDIChild
                 ElseIf flag = .ClearField.keyCodeExists(keyData) Then
                     processed = True
                     Me.EditClearField(True)
-                ElseIf flag = .ClearOperation.keyCodeExists(keyData) Then
+                ElseIf flag = .ClearOrder.keyCodeExists(keyData) Then
                     processed = True
                     Me.EditClearOrder(True)
                 ElseIf flag = .ChangeOrderCount.keyCodeExists(keyData) Then
