@@ -58,8 +58,8 @@ Public Class frmNazoCheckAnswer
 
     Private Sub Form_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' なぞぷよ解答探索スレッド開始
-        mThread.Start()
         mStartDate = Now
+        mThread.Start()
         tim.Enabled = True
     End Sub
 
