@@ -3,7 +3,7 @@ Public Class frmOutputImage
     Dim mSimuData As PuyoSet.CSimuData
     Dim mText As String
     Dim mFilePath As String
-    Dim mBitmap As Bitmap = My.Resources.chip
+    Dim mBitmap As Bitmap
     Dim mChip As CChip
     Dim mOutputImageField As COutputImageField
     Dim mOutputImageOrder As COutputImageOrder
@@ -127,6 +127,7 @@ Public Class frmOutputImage
     Private Sub cboType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSelect.SelectedIndexChanged
         ' These cases follow the order of the combo items in the designer. Reordering the items
         ' means changing this mapping too. Index 0 falls to Case Else.
+        Dim oldBitmap As Bitmap = mBitmap
         Select Case cboSelect.SelectedIndex
             Case 1
                 mBitmap = mOutputImageField.MakeBitmap(False, -1, 1)
@@ -146,6 +147,7 @@ Public Class frmOutputImage
                 mBitmap = mOutputImageField.MakeBitmap(False, 4, 1)
         End Select
         pic.Image = Me.mBitmap
+        If oldBitmap IsNot Nothing AndAlso oldBitmap IsNot mBitmap Then oldBitmap.Dispose()
         ' Sizing the box to the bitmap lets the AutoScroll panel show scroll bars for large
         ' pictures.
         pic.Size = mBitmap.Size
