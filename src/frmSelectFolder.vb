@@ -41,7 +41,12 @@ Public Class frmSelectFolder
     End Sub
 
     Private Sub driveList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles driveList.SelectedIndexChanged
-        folderList.Path = driveList.Drive
+        Try
+            folderList.Path = driveList.Drive
+        Catch ex As IO.IOException
+            MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            driveList.Drive = IO.Path.GetPathRoot(folderList.Path)
+        End Try
     End Sub
 
     Private Sub folderList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles folderList.SelectedIndexChanged
