@@ -186,9 +186,9 @@ Public Class frmSimuOjyamaFall
         Select Case count
             Case 1 : Return "1,2,4,8,16,32"
             Case 2 : Return "3,5,6,9,10,12,17,18,20,24,33,34,36,40,48"
-            Case 3 : Return "7,11,13,19,21,22,25,26,28,35,37,38,41,42,44,49,50,52,56"
+            Case 3 : Return "7,11,13,14,19,21,22,25,26,28,35,37,38,41,42,44,49,50,52,56"
             Case 4 : Return "15,23,27,29,30,39,43,45,46,51,53,54,57,58,60"
-            Case 5 : Return "31,47,55,59,61,63"
+            Case 5 : Return "31,47,55,59,61,62"
             Case 6 : Return "63"
             Case Else : Return "0"
         End Select
