@@ -607,11 +607,11 @@ Public Class frmMDIChildBase
         mAutoPlayInterval = 0
     End Sub
     Public Sub ViewAutoPlayPause()
-        ' Resumes with the Interval left from the last start. ViewAutoPlayStop does not reset
-        ' Interval, so after a stop this restarts at that rate while mAutoPlayNo stays 0.
+        ' Resumes with the interval of the last start. After a stop the interval is 0, so this
+        ' does not restart playback.
         If (Me.timAutoPlay.Enabled) Then
             Me.timAutoPlay.Enabled = False
-        ElseIf (Me.timAutoPlay.Interval > 0) Then
+        ElseIf (mAutoPlayInterval > 0) Then
             Me.timAutoPlay.Enabled = True
         End If
     End Sub
