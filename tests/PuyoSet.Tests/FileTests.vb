@@ -23,6 +23,14 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub PairListAfterBoardWithSpacedRowsBecomesMoves()
+        ' 空きを空白で書いた盤面の行 "    rg" は組ぷよ1つにも見えるが、盤面の後の組ぷよ一覧が手順になる
+        Dim data As CSimuData = CInputText.CreateSimuData(String.Join(vbLf, "    rg", "   r  ", "rg by yp"))
+        Assert.Equal(3, data.Order.Count)
+        Assert.Equal(EPuyo.Yellow, CType(data.Order(2).Puyo1, EPuyo))
+    End Sub
+
+    <Fact>
     Public Sub ScoreBonusDatFileLoadsBack()
         Dim bonus As CScoreBonus = CScoreBonus.DefaultACPuyo2CPU()
         Dim filePath As String = Path.GetTempFileName()

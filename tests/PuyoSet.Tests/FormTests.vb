@@ -67,6 +67,47 @@ Public Class FormTests
             ctl.SetMetaList(metaList)
             Application.DoEvents()
             Assert.True(metaList.Equal(ctl.GetMetaList(True)))
+            ' 上へ2回で2つ上に移る
+            metaList.Add(New CMeta("出典", "本"))
+            ctl.SetMetaList(metaList)
+            ctl.dg.CurrentCell = ctl.dg.Rows(2).Cells(1)
+            ctl.btnUp.PerformClick()
+            ctl.btnUp.PerformClick()
+            Assert.Equal("出典", ctl.GetMetaList(True)(0).Name)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PauseAfterStopKeepsReplayStopped()
+        Dim data As New CSimuData()
+        data.Order.Add(MakePair(1, 2, 3, 0))
+        data.Order.Add(MakePair(3, 4, 3, 0))
+        Using frm As New frmMDIChild16(New CConfig(), data)
+            frm.Show()
+            frm.ViewAutoPlayStart(1)
+            frm.ViewAutoPlayPause()
+            Assert.False(frm.timAutoPlay.Enabled)
+            frm.ViewAutoPlayPause()
+            Assert.True(frm.timAutoPlay.Enabled)
+            frm.ViewAutoPlayStop()
+            frm.ViewAutoPlayPause()
+            Assert.False(frm.timAutoPlay.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OjamaDialogDropsTheCountDrawn()
+        ' 11個は 6列 x 1段 + 5列：5列の並びに 6列のものが混じると 12個になる
+        With App.Config.Simu.OjyamaFall
+            .Count1Min = 11
+            .Count1Max = 11
+        End With
+        Using frm As New frmSimuOjyamaFall()
+            frm.Show()
+            For i As Integer = 1 To 60
+                frm.btnCount1.PerformClick()
+                Assert.Equal(11, frm.OrderData.JyamaCount)
+            Next
         End Using
     End Sub
 

@@ -26,4 +26,15 @@ Public Class SettingsTests
         Assert.Equal(".dat", loaded.FormSimuRandomOrder.FileExt)
     End Sub
 
+    <Fact>
+    Public Sub RandomOrderWithColourCountZeroUsesOneColour()
+        ' 設定ファイルの使用色数が 0 でも止まらずに 1 色で配ぷよを作る
+        Dim rand As CRandomOrder = CRandomOrder.DefaultACPuyo2()
+        rand.UseColor = 0
+        Dim making As Task(Of COrder) = Task.Run(Function() rand.MakeOrder(Nothing))
+        Assert.True(making.Wait(10000))
+        Assert.Equal(rand.MakeCount, making.Result.Count)
+        Assert.Equal(making.Result(0).Puyo1, making.Result(rand.MakeCount - 1).Puyo2)
+    End Sub
+
 End Class
