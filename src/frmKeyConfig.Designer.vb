@@ -1057,10 +1057,10 @@ Partial Public Class frmKeyConfig
         Me.Label51.Margin = New System.Windows.Forms.Padding(3, 3, 3, 0)
         Me.Label51.Name = "Label51"
         Me.Label51.Size = New System.Drawing.Size(84, 19)
-        Me.InitializeComponentPart2()
-        Me.InitializeComponentPart3()
-        Me.InitializeComponentPart4()
-        Me.InitializeComponentPart5()
-        Me.InitializeComponentPart6()
+        Me.InitializeEditTab()
+        Me.InitializeEditFieldTab()
+        Me.InitializeEditOrderTab()
+        Me.InitializeSimuViewTab()
+        Me.InitializeNazoTab()
     End Sub
 End Class

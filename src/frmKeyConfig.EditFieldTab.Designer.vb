@@ -5,7 +5,7 @@ Partial Class frmKeyConfig
     'Windows フォーム デザイナを使用して変更できます。  
     'コード エディタを使って変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart3()
+    Private Sub InitializeEditFieldTab()
         '
         'Panel34
         '

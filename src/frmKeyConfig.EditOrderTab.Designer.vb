@@ -2,7 +2,7 @@ Partial Class frmKeyConfig
     Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponentPart4()
+    Private Sub InitializeEditOrderTab()
         '
         'Panel9
         '

@@ -2,7 +2,7 @@ Partial Class frmKeyConfig
     Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart5()
+    Private Sub InitializeSimuViewTab()
         Me.txtSOperationTurnRight.Location = New System.Drawing.Point(0, 69)
         Me.txtSOperationTurnRight.Margin = New System.Windows.Forms.Padding(0, 0, 3, 3)
         Me.txtSOperationTurnRight.MaxLength = 255
