@@ -173,12 +173,11 @@ Partial Friend Class CNazoCheckAnswerThread
 
                     If (mSimuData.Nazo.CompleteFlag) Then
                         flag = True
-                        ' In first-answer mode AnswerOrderFound is never raised; only AnswerFound
-                        ' follows.
-                        If (Not checkAll) Then Exit For
                         ' Passes order.Copy() rather than the live order, which the search keeps
                         ' changing.
                         RaiseEvent AnswerOrderFound(Me, New AnswerOrderEventArgs(order.Copy()))
+                        ' In first-answer mode the search ends with this one answer.
+                        If (Not checkAll) Then Exit For
                     ElseIf (Not mSimuData.Nazo.LoseFlag) Then
                         If (Not mSimuData.Nazo.ErrorFlag) Then
                             If (CheckAnswer(orderIndex + 1, checkAll)) Then

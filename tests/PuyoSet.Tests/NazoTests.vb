@@ -21,22 +21,38 @@ Public Class NazoTests
         data.Order.Add(MakePair(1, 1, 1, 0))
         data.Mode = CSimuData.EMode.Nazo
 
-        Dim answers As New List(Of COrder)
         Dim progress As CNazoCheckAnswerThread.ProgressEventArgs = Nothing
+        Dim answers As List(Of COrder) = Search(data, progress)
+        Assert.Equal(progress.Maximum, progress.Value)
+        Assert.True(answers.Count > 1)
+        AssertSolves(data, answers(0))
+
+        ' 読み込んだ手順が解けていなければ、最初の解答だけを返す
+        data.Order(2).Col = 6
+        answers = Search(data, progress)
+        Assert.Equal(1, answers.Count)
+        AssertSolves(data, answers(0))
+    End Sub
+
+    Private Shared Function Search(ByVal data As CSimuData, ByRef progress As CNazoCheckAnswerThread.ProgressEventArgs) As List(Of COrder)
+        Dim answers As New List(Of COrder)
+        Dim last As CNazoCheckAnswerThread.ProgressEventArgs = Nothing
         Dim done As New ManualResetEvent(False)
-        Using search As New CNazoCheckAnswerThread(data)
-            AddHandler search.AnswerOrderFound, Sub(sender, e) answers.Add(e.Order)
-            AddHandler search.ProgressValueChanged, Sub(sender, e) progress = e
-            AddHandler search.Completed, Sub(sender, e) done.Set()
-            search.Start()
+        Using check As New CNazoCheckAnswerThread(data.Copy())
+            AddHandler check.AnswerOrderFound, Sub(sender, e) answers.Add(e.Order)
+            AddHandler check.ProgressValueChanged, Sub(sender, e) last = e
+            AddHandler check.Completed, Sub(sender, e) done.Set()
+            check.Start()
             Assert.True(done.WaitOne(60000))
         End Using
+        progress = last
+        Return answers
+    End Function
 
-        Assert.Equal(progress.Maximum, progress.Value)
-        Assert.NotEmpty(answers)
+    Private Shared Sub AssertSolves(ByVal data As CSimuData, ByVal answer As COrder)
         Dim replay As CSimuData = data.Copy()
         replay.Order.Clear()
-        replay.Order.AddRange(answers(0))
+        replay.Order.AddRange(answer)
         replay.MoveFirst()
         replay.MoveLast()
         Assert.True(replay.Nazo.CompleteFlag)
