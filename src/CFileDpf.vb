@@ -158,8 +158,8 @@ Public Class CFileDpf
   End Function
 
   ''' <summary>
-  ''' Works on copies so that RemoveBlankData does not change the caller's order. Errors are
-  ''' swallowed, so the file may be left unwritten.
+  ''' Works on copies so that RemoveBlankData does not change the caller's order. Errors pass to
+  ''' the caller, which reports a failed save.
   ''' </summary>
   Public Shared Sub SaveFile(ByVal filePath As String, ByVal simuData As PuyoSet.CSimuData)
     Try
@@ -229,7 +229,8 @@ Public Class CFileDpf
 
       My.Computer.FileSystem.WriteAllBytes(filePath, dpfData, False)
     Catch ex As Exception
-      '例外不考慮
+      ' 保存できなかったことは呼び出し元に伝える
+      Throw
     End Try
   End Sub
 

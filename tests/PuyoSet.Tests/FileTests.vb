@@ -64,6 +64,8 @@ Public Class FileTests
         CFileDpf.SaveFile(filePath, data)
         Dim loaded As CSimuData = CFileDpf.OpenFile(filePath)
         Assert.True(data.Order.Equal(loaded.Order))
+        ' 保存できない場所は呼び出し元に伝わり、保存失敗として扱われる
+        Assert.ThrowsAny(Of IOException)(Sub() CFileDpf.SaveFile(Path.Combine(filePath & "_nofolder", "a.dpf"), data))
     End Sub
 
 End Class
