@@ -185,7 +185,7 @@ Public Class CFileText
         End If
 
         Try
-            Using stream As New FileStream(filePath, FileMode.Open)
+            Using stream As New FileStream(filePath, FileMode.Open, FileAccess.Read)
                 Dim bytesData As Byte() = New Byte(CInt(stream.Length) - 1) {}
 
                 stream.Read(bytesData, 0, bytesData.Length)

@@ -20,6 +20,10 @@ Public Class FileTests
         Assert.True(data.Equal(loaded))
         Assert.Equal(2, loaded.Order.Count)
         Assert.Equal(1, loaded.StartField(2, loaded.StartField.Rows))
+        ' 他のプログラムが読み込み用に開いていても読める
+        Using held As New FileStream(filePath, FileMode.Open, FileAccess.Read, FileShare.Read)
+            Assert.True(data.Equal(CFileText.OpenFile(filePath)))
+        End Using
     End Sub
 
     <Fact>
