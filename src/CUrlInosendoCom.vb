@@ -28,7 +28,7 @@ Public Class CUrlInosendoCom
         Dim dataChars As New StringBuilder()
         For Each s As String In queryString
             ' データとして有効な文字だけ追加
-            If "012345678".IndexOf(s) >= 0 Then
+            If "0123456789".IndexOf(s) >= 0 Then
                 dataChars.Append(s)
             End If
         Next s

@@ -51,6 +51,10 @@ Public Class UrlTests
         AssertSame(data, CUrlInosendoCom.DecodeURL(CUrlInosendoCom.EncodeURL(data)), False)
         AssertSame(data, CUrlMattulwan.DecodeURL(CUrlMattulwan.EncodeURL(data)), False)
         AssertSame(data, CUrlV61aqPuyoNet.DecodeURL(CUrlV61aqPuyoNet.EncodeURL(data)), False)
+        ' inosendo の 9 は 9 のぷよ（最下段の 5列目）、4 は赤（6列目）
+        Dim field As CField = CUrlInosendoCom.DecodeURL("http://www.inosendo.com/puyo/rensim/??94").StartField
+        Assert.Equal(EPuyo.SameColor, CType(field(5, field.Rows), EPuyo))
+        Assert.Equal(EPuyo.Red, CType(field(6, field.Rows), EPuyo))
     End Sub
 
     <Fact>
