@@ -145,7 +145,7 @@ Public Class LBLSimuInfo
 
         Dim str As String = ""
 
-        Select Case 1
+        Select Case If(mSimuData.Nazo.CompleteFlag, 1, 0)
 
             Case 1
 

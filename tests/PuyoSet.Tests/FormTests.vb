@@ -112,6 +112,24 @@ Public Class FormTests
     End Sub
 
     <Fact>
+    Public Sub SimuInfoLabelShowsTheNazoOutcome()
+        Dim data As New CSimuData()
+        Using lbl As New LBLSimuInfo()
+            lbl.InitControl(data)
+            data.Nazo.LoseFlag = True
+            lbl.Draw()
+            Assert.Equal("ばたんきゅ～", lbl.Text)
+            data.Nazo.LoseFlag = False
+            data.Nazo.ErrorFlag = True
+            lbl.Draw()
+            Assert.Equal("不可能な設置", lbl.Text)
+            data.Nazo.CompleteFlag = True
+            lbl.Draw()
+            Assert.Equal("やった！", lbl.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FolderDialogReturnsTheFolder()
         Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "puyoset_folder")).FullName
         Using frm As New frmSelectFolder(folder)
